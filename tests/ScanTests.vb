@@ -2,12 +2,6 @@ Imports Xunit
 
 Public Class ScanTests
 
-    Private Shared Function Row(ByVal kind As Integer, ByVal name As String, ByVal artist As String, ByVal path As String, ByVal user As User) As String
-        Dim info As New IO.FileInfo(path)
-        Dim bytes As Byte() = IO.File.ReadAllBytes(path)
-        Return String.Join("|", kind, name, artist, "Album", "", "", info.Length, BitConverter.ToInt32(bytes, 24), 0, path, "")
-    End Function
-
     <Fact>
     Public Sub Scan_RemovesTheWeakerEntries_ListsTheirFiles_AndWritesTheLogs()
         Using user As New User()
@@ -15,13 +9,13 @@ Public Class ScanTests
             Dim copy1 = user.Wav("copy1.wav", 2, 8000), copy2 = user.Wav("copy2.wav", 2, 8000)
             Dim noArtist1 = user.Wav("n1.wav", 1, 8000), noArtist2 = user.Wav("n2.wav", 2, 8000)
             Dim unknown = user.Wav("Unknown Artist/s5.wav", 1, 8000), known = user.Wav("other/s5.wav", 2, 8000)
-            Dim rows As String() = {Row(1, "Song 1", "Artist A", small, user), Row(1, "Song 1", "Artist A", big, user),
-                Row(2, "Song 1", "Artist A", big, user),
-                Row(1, "Song 2", "Artist A", copy1, user), Row(1, "Song 2", "Artist A", copy2, user),
-                Row(1, "Song 3", "", noArtist1, user), Row(1, "Song 3", "", noArtist2, user),
+            Dim rows As String() = {User.Row(1, "Song 1", "Artist A", small), User.Row(1, "Song 1", "Artist A", big),
+                User.Row(2, "Song 1", "Artist A", big),
+                User.Row(1, "Song 2", "Artist A", copy1), User.Row(1, "Song 2", "Artist A", copy2),
+                User.Row(1, "Song 3", "", noArtist1), User.Row(1, "Song 3", "", noArtist2),
                 "1|Song 4|Artist B|Album|||||||",
-                Row(1, "Song 5", "Artist C", unknown, user), Row(1, "Song 5", "Artist C", known, user)}
-            IO.File.WriteAllText(user.LibraryFile, User.Header & vbLf & String.Join(vbLf, rows).Replace("|", vbTab) & vbLf)
+                User.Row(1, "Song 5", "Artist C", unknown), User.Row(1, "Song 5", "Artist C", known)}
+            user.Start(rows)
             Dim errorLog As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(iTunes_Duplicates.Form1).Assembly.Location), "iTunesDrError.txt")
             IO.File.Delete(errorLog)
 

@@ -19,17 +19,26 @@ Friend Class User
     Friend Form As Form1
     Private WithEvents Clock As New Timer With {.Interval = 100}
 
-    ''' <summary>Writes the library rows (tab-separated, without the header) and shows Form1 over it.</summary>
-    Friend Sub New(ByVal ParamArray rows As String())
+    Friend Sub New()
         IO.Directory.CreateDirectory(Dir)
-        IO.File.WriteAllText(LibraryFile, Header & vbLf & String.Join(vbLf, rows.Select(Function(r) r.Replace("|", vbTab).Replace("~", Dir))) & vbLf)
-        Environment.SetEnvironmentVariable("ITUNES_LIBRARY", LibraryFile)
         Environment.SetEnvironmentVariable("ITUNES_PLAYING", Nothing)
         Clock.Start()
+    End Sub
+
+    ''' <summary>Writes the library rows ("|" between fields, "~" for Dir) and shows Form1 over it.</summary>
+    Friend Sub Start(ByVal ParamArray rows As String())
+        IO.File.WriteAllText(LibraryFile, Header & vbLf & String.Join(vbLf, rows.Select(Function(r) r.Replace("|", vbTab).Replace("~", Dir))) & vbLf)
+        Environment.SetEnvironmentVariable("ITUNES_LIBRARY", LibraryFile)
         Form = New Form1()
         Form.Show()
         Application.DoEvents()
     End Sub
+
+    ''' <summary>A library row for a WAV file that Wav wrote.</summary>
+    Friend Shared Function Row(ByVal kind As Integer, ByVal name As String, ByVal artist As String, ByVal path As String, Optional ByVal playlists As String = "") As String
+        Dim bytes As Byte() = IO.File.ReadAllBytes(path)
+        Return String.Join("|", kind, name, artist, "Album", "", "", bytes.Length, BitConverter.ToInt32(bytes, 24), 0, path, playlists)
+    End Function
 
     Friend ReadOnly Property LibraryFile As String
         Get
@@ -114,7 +123,7 @@ Friend Class User
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Clock.Stop()
-        Form.Close()
-        Form.Dispose()
+        Form?.Close()
+        Form?.Dispose()
     End Sub
 End Class
