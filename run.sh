@@ -10,6 +10,6 @@ lyrics=${2:-$(dirname "$1")/lyrics}
 mkdir -p "$lyrics"
 mono "$here/stubs/lyrics/bin/Debug/net48/lyrics.exe" 8765 "$lyrics" &
 site=$!
-trap 'kill $site' EXIT
+trap 'kill $site 2>/dev/null' EXIT
 ITUNES_LIBRARY=$(realpath "$1") MONO_IOMAP=all http_proxy=http://127.0.0.1:8765 PATH="$here/stubs/genpuid:$PATH" \
   mono "$here/src/bin/Debug/net48/iTunesDuplicates.exe"

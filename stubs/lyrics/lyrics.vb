@@ -16,7 +16,9 @@ Module lyrics
             Using client As Sockets.TcpClient = listener.AcceptTcpClient()
                 Dim stream As IO.Stream = client.GetStream()
                 Dim reader As New IO.StreamReader(stream)
-                Dim target As String = reader.ReadLine().Split(" "c)(1)
+                Dim request As String = reader.ReadLine()
+                If request Is Nothing Then Continue Do
+                Dim target As String = request.Split(" "c)(1)
                 Do While reader.ReadLine() <> ""
                 Loop
                 Dim query As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
