@@ -29,6 +29,17 @@ Public Class RemoveTests
     End Sub
 
     <Fact>
+    Public Sub Remove_AFileThatCannotBeDeleted_IsReported_AndTheRunGoesOn()
+        Using user As New User()
+            Dim listed As String() = Scan(user)
+            IO.File.Delete(listed(1))
+            user.Form.RemoveButton.PerformClick()
+            Assert.Equal({"b/song.wav", "one_big.wav", "two_hi.wav"}, FilesIn(user))
+            Assert.Equal({"Error occured on Deleting Track " & listed(1), "Done Deleting"}, user.Messages)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub RemoveWithBackup_MovesTheListedFiles_RenamingOnAClash()
         Using user As New User()
             Scan(user)

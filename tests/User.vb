@@ -115,6 +115,9 @@ Friend Class User
                     browser.SelectedPath = Folder
                     window.DialogResult = DialogResult.OK
                 End If
+            ElseIf OnForm Is Nothing Then
+                Messages.Add(window.Text)
+                window.Close()
             Else
                 OnForm(window)
             End If
