@@ -74,6 +74,21 @@ Public Class RemoveTests
     End Sub
 
     <Fact>
+    Public Sub BackupCheckBox_AFolderWithLessFreeSpaceThanNeeded_IsRefused()
+        Using user As New User()
+            ' The listed file counts twice the free bytes of the volume: more than it holds, less than 1024 times it.
+            Dim low As String = user.Wav("low.wav", 1, 8000), high As String = user.Wav("high.wav", 1, 16000)
+            user.Start(String.Join("|", 1, "Song", "A", "Album", "", "", New IO.DriveInfo("/").AvailableFreeSpace * 2, 8000, 0, low, ""), User.Row(1, "Song", "A", high))
+            user.Form.Button1.PerformClick()
+            user.Messages.Clear()
+            user.Folder = user.Dir
+            User.Click(user.Form.BackupCheckBox)
+            Assert.Equal({"InSufficient Disk Space! Backup Cancelled!"}, user.Messages)
+            Assert.False(user.Form.BackupCheckBox.Checked)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub BackupCheckBox_ACancelledFolderBrowser_UnchecksIt()
         Using user As New User()
             Scan(user)

@@ -7,9 +7,8 @@ Public Class FileSystemObject
     ''' <summary>Mode 8 appends; create makes the file when it is missing.</summary>
     Public Function OpenTextFile(ByVal fileName As String, ByVal ioMode As Integer, ByVal create As Boolean) As TextStream
         If Not create AndAlso Not IO.File.Exists(fileName) Then Throw New IO.FileNotFoundException("File not found", fileName)
-        ' Shared for writing, so that a stream the program dropped without Close does not lock the file.
         Dim mode As IO.FileMode = If(ioMode = 8, IO.FileMode.Append, IO.FileMode.Create)
-        Return New TextStream(New IO.StreamWriter(New IO.FileStream(fileName, mode, IO.FileAccess.Write, IO.FileShare.ReadWrite)))
+        Return New TextStream(New IO.StreamWriter(New IO.FileStream(fileName, mode, IO.FileAccess.Write, IO.FileShare.Read)))
     End Function
 
     Public Function FileExists(ByVal fileSpec As String) As Boolean
