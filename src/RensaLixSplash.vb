@@ -7,7 +7,7 @@ Public NotInheritable Class RensaLixSplash
     ''' Version.Text doubles as the format string, so it can be formatted only once. The minor part
     ''' is zero-padded: version 2.5 shows as "Version 2.05".
     ''' </summary>
-    Private Sub SplashScreen1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub RensaLixSplash_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         '  Set up the dialog text at runtime according to the application's assembly information.  
 
         'Application title
