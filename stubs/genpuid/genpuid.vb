@@ -34,11 +34,11 @@ Module genpuid
         Do While pos + 8 <= bytes.Length
             Dim size As Integer = BitConverter.ToInt32(bytes, pos + 4)
             If ascii.GetString(bytes, pos, 4) = "LIST" AndAlso ascii.GetString(bytes, pos + 8, 4) = "INFO" Then
-                Dim sub_ As Integer = pos + 12
-                Do While sub_ + 8 <= pos + 8 + size
-                    Dim subSize As Integer = BitConverter.ToInt32(bytes, sub_ + 4)
-                    tags(ascii.GetString(bytes, sub_, 4)) = Text.Encoding.UTF8.GetString(bytes, sub_ + 8, subSize).TrimEnd(Chr(0))
-                    sub_ += 8 + subSize + (subSize And 1)
+                Dim entry As Integer = pos + 12
+                Do While entry + 8 <= pos + 8 + size
+                    Dim entrySize As Integer = BitConverter.ToInt32(bytes, entry + 4)
+                    tags(ascii.GetString(bytes, entry, 4)) = Text.Encoding.UTF8.GetString(bytes, entry + 8, entrySize).TrimEnd(Chr(0))
+                    entry += 8 + entrySize + (entrySize And 1)
                 Loop
             End If
             pos += 8 + size + (size And 1)
